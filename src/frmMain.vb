@@ -10,6 +10,8 @@ Public Class frmMain
         ' Disposing the timer first keeps a late tick from reopening the reminder form after it is
         ' closed.
         timerSteps.Dispose()
+        ' Mono leaves the tray icon out of components, and its finalizer fails at exit.
+        NotifyIcon1.Dispose()
         frmRemindMe.Close()
         frmSetup.Close()
     End Sub
