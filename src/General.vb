@@ -173,6 +173,7 @@ Module General
             ' The default value of CurVer looks like "Excel.Application.14". Its last dotted piece
             ' "14" maps to 2010.
             strKeyResult = regKey.GetValue(String.Empty)
+            regKey.Close()
             strKeyResult = strKeyResult.Substring(strKeyResult.LastIndexOf(".") + 1)
             Select Case strKeyResult
                 Case "7"

@@ -14,9 +14,9 @@ Module Main
     Public Sub WriteUserData()
 
         ' The line is positional: time/info/remind/sound/X/Y, for example "7:30:00/Time is
-        ' up!/1/0/100/200". A "/" inside the message shifts every later field when the line is
-        ' read back.
-        Dim strTmp As String = strSetupTime + "/" + strInfo + "/"
+        ' up!/1/0/100/200". A "/" inside the message is written as "%2F" and a "%" as "%25", so
+        ' the later fields stay in place.
+        Dim strTmp As String = strSetupTime + "/" + strInfo.Replace("%", "%25").Replace("/", "%2F") + "/"
         If bRemind Then
             strTmp = strTmp + "1/"
         Else
@@ -42,7 +42,7 @@ Module Main
         ' StringSplitOptions.None keeps empty fields, so an empty time or message leaves the later
         ' indexes in place.
         strSetupTime = GetNumString(strTmp, "/", 0, StringSplitOptions.None)
-        strInfo = GetNumString(strTmp, "/", 1, StringSplitOptions.None)
+        strInfo = GetNumString(strTmp, "/", 1, StringSplitOptions.None).Replace("%2F", "/").Replace("%25", "%")
         If GetNumString(strTmp, "/", 2, StringSplitOptions.None) = "1" Then
             bRemind = True
         Else
@@ -68,9 +68,9 @@ Module Main
 
         If X > XMax Then X = XMax
         If X < 0 Then X = 0
-        ' A Y outside the range goes to the lowest position. The next line covers a form taller
-        ' than the work area.
-        If Y > YMax OrElse Y < 0 Then Y = YMax
+        ' A Y outside the range goes to the nearest edge. The next line covers a form taller than
+        ' the work area.
+        If Y > YMax Then Y = YMax
         If Y < 0 Then Y = 0
 
     End Sub

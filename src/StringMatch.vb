@@ -11,9 +11,9 @@ Module StringMatch
         ' matches because of the "+".
         strRegSet = "^[" + strRegSet + "]+$"
         If ignoreCase Then
-            ' The pattern is uppercased too, so a letter escape such as \w becomes \W.
-            Dim re As New Regex(strRegSet.ToUpper)
-            Return re.IsMatch(strVal.ToUpper)
+            ' RegexOptions.IgnoreCase leaves letter escapes such as \w as written.
+            Dim re As New Regex(strRegSet, RegexOptions.IgnoreCase)
+            Return re.IsMatch(strVal)
         Else
             Dim re As New Regex(strRegSet)
             Return re.IsMatch(strVal)
@@ -79,9 +79,9 @@ Module StringMatch
     '用于检查小数（百分比计算时测试其含有"%"即为百分比）
     Public Function MatchDecimal(strDecimal As String) As Boolean
 
-        ' At least one digit is needed on each side of a middle character, so a bare "24" fails.
-        ' ParseDecimal pads such input to "24.0" first.
-        Dim strRegex As String = "^[+-]{0,1}([0-9]+).([0-9]+)$"
+        ' At least one digit is needed on each side of the dot, so a bare "24" fails. ParseDecimal
+        ' pads such input to "24.0" first.
+        Dim strRegex As String = "^[+-]{0,1}([0-9]+)\.([0-9]+)$"
         Dim re As New Regex(strRegex)
         strDecimal = DeleteThousands(strDecimal.Trim)
         Return re.IsMatch(strDecimal)
@@ -94,9 +94,11 @@ Module StringMatch
     Public Function ParseInteger(strText As String) As Integer
 
         If MatchInt(strText) Then
-            ' "1,234" gives 1234. A value outside the Int32 range passes MatchInt and makes Parse
-            ' throw OverflowException.
-            Return Int32.Parse(strText.Trim, NumberStyles.AllowThousands Or NumberStyles.AllowLeadingSign)
+            ' "1,234" gives 1234. A value outside the Int32 range passes MatchInt, and TryParse then
+            ' leaves nResult at 0.
+            Dim nResult As Integer = 0
+            Int32.TryParse(strText.Trim, NumberStyles.AllowThousands Or NumberStyles.AllowLeadingSign, Nothing, nResult)
+            Return nResult
         Else
             Return 0
         End If
@@ -127,7 +129,8 @@ Module StringMatch
         If strText.EndsWith(".") Then strText = strText + "0"
 
         If MatchDecimal(strText) Then
-            newResult = Decimal.Parse(strText, NumberStyles.AllowDecimalPoint Or NumberStyles.AllowThousands Or NumberStyles.AllowLeadingSign)
+            ' A value outside the Decimal range leaves newResult at 0.
+            Decimal.TryParse(strText, NumberStyles.AllowDecimalPoint Or NumberStyles.AllowThousands Or NumberStyles.AllowLeadingSign, Nothing, newResult)
         Else
             ' Unparseable text gives 0, the same result as "0".
             newResult = 0D

@@ -121,19 +121,19 @@ Public Class JobTests
     <Fact>
     Public Sub UserDataComesBackAndOffScreenPlaceMovesIn()
         Dim frm As frmMain = ShowClock()
-        strSetupTime = "7:05:00" : strInfo = "起来活动" : bRemind = True : bSound = False : X = 12 : Y = 34
+        strSetupTime = "7:05:00" : strInfo = "起来/活动 50%" : bRemind = True : bSound = False : X = 12 : Y = 34
         WriteUserData()
-        Assert.Equal("7:05:00/起来活动/1/0/12/34", IO.File.ReadAllText(strDataPath))
+        Assert.Equal("7:05:00/起来%2F活动 50%25/1/0/12/34", IO.File.ReadAllText(strDataPath))
         strSetupTime = "" : strInfo = "" : bRemind = False : bSound = True : X = 0 : Y = 0
         ReadUserData()
-        Assert.Equal({"7:05:00", "起来活动", "True", "False", "12", "34"},
+        Assert.Equal({"7:05:00", "起来/活动 50%", "True", "False", "12", "34"},
                      {strSetupTime, strInfo, bRemind.ToString(), bSound.ToString(), X.ToString(), Y.ToString()})
 
         X = 100000 : Y = -5
         WriteUserData()
         ReadUserData()
         Assert.Equal(Screen.PrimaryScreen.WorkingArea.Width - frm.Width, X)
-        Assert.Equal(Screen.PrimaryScreen.WorkingArea.Height - frm.Height, Y)
+        Assert.Equal(0, Y)
     End Sub
 
 End Class

@@ -1,4 +1,5 @@
-' The rules that the jobs rest on: the accepted time forms and the positional fields of app.ini.
+' The rules that the jobs rest on: the accepted time forms, the positional fields of app.ini and
+' number parsing.
 Public Class RuleTests
 
     'CheckTime接受H:mm与H:mm:ss，拒绝其他形式
@@ -20,6 +21,14 @@ Public Class RuleTests
         Assert.Equal("1", GetNumString("/Time is up!/1", "/", 1))
         Assert.Equal("", GetNumString("/Time is up!/1", "/", 3, StringSplitOptions.None))
         Assert.Equal("", GetNumString("", "/", 0, StringSplitOptions.None))
+    End Sub
+
+    '超出范围的数字无法转换，返回0
+    <Fact>
+    Public Sub ParseGivesZeroForNumbersOutOfRange()
+        Assert.Equal(1234, ParseInteger(" 1,234"))
+        Assert.Equal(0, ParseInteger("99999999999"))
+        Assert.Equal(0D, ParseDecimal("99999999999999999999999999999.5"))
     End Sub
 
 End Class
