@@ -159,12 +159,10 @@ Module General
     Public Function GetOfficeVersion() As Integer
 
         Dim KeyName As String = "\Excel.Application\CurVer"
-        Dim KeyValue As String = ""
+        Dim KeyValue As Integer = 0
         Dim strKeyResult As String = ""
 
-        Dim regKey As Microsoft.Win32.RegistryKey = Nothing
-
-        regKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(KeyName, False)
+        Dim regKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(KeyName, False)
 
         If regKey Is Nothing Then
             '没有安装Office

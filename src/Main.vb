@@ -59,8 +59,7 @@ Module Main
         Y = Integer.Parse(GetNumString(strTmp, "/", 5, StringSplitOptions.None))
 
         '确保窗口显示在屏幕上
-        Dim rcWorkingArea As New Rectangle
-        rcWorkingArea = Windows.Forms.Screen.PrimaryScreen.WorkingArea
+        Dim rcWorkingArea As Rectangle = Windows.Forms.Screen.PrimaryScreen.WorkingArea
         ' X and Y are the top-left corner. With a work area 1920 wide and frmMain 300 wide, XMax
         ' is 1620.
         Dim XMax As Integer = rcWorkingArea.Width - frmMain.Width

@@ -92,7 +92,7 @@ Public Class frmMain
             If bFormHide Then
                 Me.Show()
 
-                AppActivate((Process.GetCurrentProcess.Id))
+                AppActivate(Process.GetCurrentProcess.Id)
                 bFormHide = Not bFormHide
             Else
                 Me.Hide()
@@ -122,7 +122,7 @@ Public Class frmMain
 
             If bFormHide Then
                 Me.Show()
-                AppActivate((Process.GetCurrentProcess.Id))
+                AppActivate(Process.GetCurrentProcess.Id)
                 bFormHide = Not bFormHide
             Else
                 Me.Hide()
