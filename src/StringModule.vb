@@ -36,7 +36,7 @@ Module StringModule
     End Function
 
     '在字符串中每隔nSegLength个字符插入指定字符
-    Public Function InsertRandomCharToString(ByVal strVal As String, Optional ByVal nSegLength As Integer = 1, Optional ByVal chSeg As Char = " "c) As String
+    Public Function InsertCharToString(ByVal strVal As String, Optional ByVal nSegLength As Integer = 1, Optional ByVal chSeg As Char = " "c) As String
 
         ' A segment length of at least the string length returns the string unchanged.
         If nSegLength < 1 OrElse strVal.Length < 2 Then Return strVal
